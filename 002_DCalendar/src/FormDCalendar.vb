@@ -26,7 +26,7 @@ Public Class FormDCalendar
 
         curTime = Now()
         DateString = Format(curTime, "MMMM dd, yyyy")
-        If C_Properties.C_Mode = e_ClockModes.eMode12 Then
+        If C_Properties.C_Mode = ClockMode.Mode12Hour Then
             If C_Properties.C_Seconds Then
                 TimeString = Format(curTime, "hh:mm:ss tt")
             Else
@@ -58,6 +58,9 @@ Public Class FormDCalendar
             'do nothing if we are already active
         Else
             amActive = True
+            GetClockProperties()
+            SetClockProperties()
+            TimerClock.Enabled = True
             PostTime()
         End If
     End Sub

@@ -14,6 +14,12 @@ Module ModDCalendar
 
     End Structure
 
+    ' The values of C_Mode.
+    Public Enum ClockMode As Byte
+        Mode12Hour = 0
+        Mode24Hour = 1
+    End Enum
+
     Public Function GetClockProperties() As Integer
 
         ' If a read fails partway, the fields copied so far keep their new values and the rest
