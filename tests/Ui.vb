@@ -18,8 +18,12 @@ Module Ui
     Function Started(Of T As Form)(f As T) As T
         Dim title = f.Text
         f.Show()
-        Assert.True(WaitFor(Function() f.Text <> title OrElse f.Controls.Find("txtClock", False).Any(Function(c) c.Text <> "")))
+        Assert.True(WaitFor(Function() f.Text <> title OrElse Posted(f)))
         Return f
+    End Function
+
+    Function Posted(f As Form) As Boolean
+        Return f.Controls.Find("txtClock", False).Any(Function(c) c.Text <> "")
     End Function
 
     ' Raises a control's Click, as a mouse click on it does.
@@ -27,13 +31,14 @@ Module Ui
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 
-    ' Runs opener, which shows a modal dialog of type T, and runs act on the dialog once it is active.
+    ' Runs opener, which shows a window of type T and returns when it closes, and runs act on
+    ' that window once it has posted the time.
     Sub OnDialog(Of T As Form)(opener As Action, act As Action(Of T))
         Dim failure As ExceptionDispatchInfo = Nothing
         Dim tm As New Timer With {.Interval = 100}
         AddHandler tm.Tick, Sub()
                                 Dim d = TryCast(Form.ActiveForm, T)
-                                If d Is Nothing Then Exit Sub
+                                If d Is Nothing OrElse Not Posted(d) Then Exit Sub
                                 tm.Stop()
                                 Try
                                     act(d)
