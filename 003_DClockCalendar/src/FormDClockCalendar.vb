@@ -116,11 +116,12 @@ Public Class FormDClockCalendar
         ' first.
         C_Properties.C_Position.X = Me.Left
         C_Properties.C_Position.Y = Me.Top
-        Dim FormPrefs As New FormDClockOptions
+        Dim FormPrefs As New FormDCalendarPrefs
         rv = FormPrefs.ShowDialog
         FormPrefs.Dispose()
         If rv = Windows.Forms.DialogResult.OK Then
             SetClockProperties()
+            PostTime()
         End If
     End Sub
 

@@ -1,6 +1,6 @@
 Imports System.Drawing.Text
 
-Module ModDCalendar
+Partial Module ModDCalendar
     Function GetClockProperties() As Integer
         'Load settings
         Try
