@@ -13,11 +13,13 @@ Module Ui
         Return done()
     End Function
 
-    ' Shows a program's window and waits until its first activation has posted: the date in
-    ' the title, or where the title is fixed, the time in txtClock.
+    ' Shows a program's window, activates it as a window manager does a program's first window,
+    ' and waits until its first activation has posted: the date in the title, or where the
+    ' title is fixed, the time in txtClock.
     Function Started(Of T As Form)(f As T) As T
         Dim title = f.Text
         f.Show()
+        f.Activate()
         Assert.True(WaitFor(Function() f.Text <> title OrElse Posted(f)))
         Return f
     End Function
