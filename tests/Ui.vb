@@ -1,5 +1,3 @@
-Imports System.Runtime.ExceptionServices
-
 ' Drives the programs' windows the way a user does, on the display in DISPLAY.
 Module Ui
 
