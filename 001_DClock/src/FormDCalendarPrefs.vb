@@ -179,12 +179,13 @@ Public Class FormDCalendarPrefs
             Case -1
                 Exit Sub
         End Select
-        T_Properties.C_Font = cmbFont.Text
         Try
             ' If creating the font fails, the exception is swallowed and the preview keeps its
-            ' previous font.
-            aFont.Dispose()
-            aFont = New Font(T_Properties.C_Font, 18, FontStyle.Bold)
+            ' previous font and C_Font its previous name.
+            Dim oldFont As Font = aFont
+            aFont = New Font(cmbFont.Text, 18, FontStyle.Bold)
+            T_Properties.C_Font = cmbFont.Text
+            If oldFont IsNot Nothing Then oldFont.Dispose()
         Catch ex As Exception
 
         End Try

@@ -47,6 +47,7 @@ Public Class FormDCalendar
     Public Sub SetClockProperties()
         Me.Left = C_Properties.C_Position.X
         Me.Top = C_Properties.C_Position.Y
+        If aFont IsNot Nothing Then aFont.Dispose()
         aFont = New Font(C_Properties.C_Font, 18, FontStyle.Bold)
     End Sub
 
@@ -84,6 +85,7 @@ Public Class FormDCalendar
         Dim dlgResult As DialogResult
 
         dlgResult = prefsBox.ShowDialog
+        prefsBox.Dispose()
         ' Position and font are reapplied only when the dialog returns OK.
         If dlgResult = DialogResult.OK Then
             SetClockProperties()

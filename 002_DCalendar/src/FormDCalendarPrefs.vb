@@ -191,11 +191,13 @@ Public Class FormDCalendarPrefs
         Dim iIndex As Integer = cmbFont.SelectedIndex
         If iIndex = -1 Then Exit Sub
 
-        T_Properties.C_Font = cmbFont.Text
         Try
-            ' Release the old font before replacing it, since each Font holds a GDI handle.
-            aFont.Dispose()
-            aFont = New Font(T_Properties.C_Font, 18, FontStyle.Bold)
+            ' Release the old font once the new one is made, since each Font holds a GDI handle. A
+            ' font that cannot be made leaves the preview font and C_Font as they were.
+            Dim oldFont As Font = aFont
+            aFont = New Font(cmbFont.Text, 18, FontStyle.Bold)
+            T_Properties.C_Font = cmbFont.Text
+            If oldFont IsNot Nothing Then oldFont.Dispose()
         Catch ex As Exception
 
         End Try

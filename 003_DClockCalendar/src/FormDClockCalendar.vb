@@ -77,8 +77,10 @@ Public Class FormDClockCalendar
         DoShowHide()
         txtClock.ForeColor = C_Properties.C_ForeColor
         txtClock.BackColor = C_Properties.C_Backcolor
+        Dim oldFont As Font = aFont
         aFont = New Font(C_Properties.C_Font, 18, FontStyle.Bold)
         txtClock.Font = aFont
+        If oldFont IsNot Nothing Then oldFont.Dispose()
         If C_Properties.C_Seconds Then
             TickstoPost = 2
         Else
