@@ -7,27 +7,25 @@ Public Class FormDCalendarPrefs
 
     Public Sub PostTime()
         curTime = Now
-        Dim AMPM As String
-        Dim ThisDate As String
-        ThisDate = Format(curTime, "MMMM dd, yyyy")
+        Dim strTime As String
 
         ' C_Mode 0 means 12-hour and any other value means 24-hour. For 14:05:09 this gives
         ' "02:05:09 PM" or "14:05:09".
         If T_Properties.C_Mode = 0 Then
             If T_Properties.C_Seconds = True Then
-                AMPM = Format(curTime, "hh:mm:ss tt")
+                strTime = Format(curTime, "hh:mm:ss tt")
             Else
-                AMPM = Format(curTime, "hh:mm tt")
+                strTime = Format(curTime, "hh:mm tt")
             End If
 
         Else
             If T_Properties.C_Seconds = True Then
-                AMPM = Format(curTime, "HH:mm:ss")
+                strTime = Format(curTime, "HH:mm:ss")
             Else
-                AMPM = Format(curTime, "HH:mm")
+                strTime = Format(curTime, "HH:mm")
             End If
         End If
-        txtClock.Text = AMPM
+        txtClock.Text = strTime
         ' Resetting the count here restarts the one-second wait whenever the time is posted,
         ' including the first post on activation.
         iTicks = 0

@@ -15,8 +15,6 @@ Public Class FormDCalendarPrefs
         ' Get the current date and time and save it.
         curTime = Now
 
-        ' Format the date.
-        Dim sstime As String = Format(curTime, "MMMM dd, yyyy")
         ' Format the current time for the preview TextBox.
 
         Dim strTime As String
@@ -188,8 +186,7 @@ Public Class FormDCalendarPrefs
 
     Private Sub cmbFont_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbFont.SelectedIndexChanged
 
-        Dim iIndex As Integer = cmbFont.SelectedIndex
-        If iIndex = -1 Then Exit Sub
+        If cmbFont.SelectedIndex = -1 Then Exit Sub
 
         Try
             ' Release the old font once the new one is made, since each Font holds a GDI handle. A
