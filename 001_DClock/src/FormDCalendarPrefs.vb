@@ -73,7 +73,7 @@ Public Class FormDCalendarPrefs
         Me.Close()
     End Sub
 
-    Private Sub FormDClockPrefs_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub FormDCalendarPrefs_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' Activated fires every time the dialog regains focus. Without this guard the working copy
         ' would be reloaded from C_Properties and unsaved choices would be lost.
         If amActive = True Then

@@ -16,7 +16,7 @@ Public Class FormDCalendar
         ' window was when closed.
         C_Properties.C_Position.X = Me.Left
         C_Properties.C_Position.Y = Me.Top
-        modDCalendar.SaveClockProperties()
+        ModDCalendar.SaveClockProperties()
         amActive = False
     End Sub
 
@@ -51,7 +51,7 @@ Public Class FormDCalendar
         aFont = New Font(C_Properties.C_Font, 18, FontStyle.Bold)
     End Sub
 
-    Private Sub FormDClock_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub FormDCalendar_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
 
         ' Activated fires each time the window regains focus; only the first activation after
         ' start or DoExit posts the date at once.
@@ -76,7 +76,7 @@ Public Class FormDCalendar
         End If
     End Sub
 
-    Private Sub FormDClock_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub FormDCalendar_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         DoExit()
     End Sub
 

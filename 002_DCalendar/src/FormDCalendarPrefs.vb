@@ -96,7 +96,7 @@ Public Class FormDCalendarPrefs
 #End Region
 
 #Region " Form Events "
-    Private Sub FormDClockPrefs_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub FormDCalendarPrefs_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' Activated fires every time the dialog regains focus. This guard keeps later activations
         ' from reloading C_Properties over edits made in the dialog.
         If amActive Then Exit Sub

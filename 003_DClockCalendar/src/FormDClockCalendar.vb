@@ -88,7 +88,7 @@ Public Class FormDClockCalendar
         End If
     End Sub
 
-    Private Sub FormDClock_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub FormDClockCalendar_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         If amActive Then Exit Sub
 
         amActive = True
@@ -108,7 +108,7 @@ Public Class FormDClockCalendar
         End If
     End Sub
 
-    Private Sub FormDClock_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub FormDClockCalendar_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         DoExit()
     End Sub
 
